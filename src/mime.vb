@@ -28,7 +28,7 @@ Public Class Mime
                         sExt = filename.Substring(iPos)
                     End If
                     For i = LBound(oItemMap) To UBound(oItemMap)
-                        If oItemMap(i).Extension = sExt Then
+                        If LCase(oItemMap(i).Extension) = LCase(sExt) Then
                             sMimeType = oItemMap(i).MimeType
                             Exit For
                         End If
